@@ -1,0 +1,63 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents ButtonBrowseInput As System.Windows.Forms.Button
+    Public WithEvents TextBoxOutputFolder As System.Windows.Forms.TextBox
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Public WithEvents ButtonBrowseOutput As System.Windows.Forms.Button
+    Friend WithEvents CheckBoxBatchConvert As System.Windows.Forms.CheckBox
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabelConversionStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripProgressBarBatch As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents TimerClear As System.Windows.Forms.Timer
+    Friend WithEvents TimerConvert As System.Windows.Forms.Timer
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuOpenVideo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSetOutputFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSaveToInputFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelHeader As System.Windows.Forms.Panel
+    Friend WithEvents LabelDescription As System.Windows.Forms.Label
+    Public WithEvents LabelHeader As System.Windows.Forms.Label
+    Public WithEvents PictureBoxHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuTopConvert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuConvert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCancel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuEnableBatchConversion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuViewLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuClearLog As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents LabelInputFileName As System.Windows.Forms.Label
+    Public WithEvents TextBoxInputFileName As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripStatusLabelCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents MenuPriority As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuAboveNormal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuNormal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuBelowNormal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuHigh As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ButtonPlay As System.Windows.Forms.Button
+    Friend WithEvents MenuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuAutoSelectPlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuSelectFLVPlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSelectQuickTimePlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSelectWindowsMediaPlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSelectZunePlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuSetFLVPlayerPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSetQuickTimePlayerPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSetWindowsMediaPlayerPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSetZunePlayerPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSelectOtherPlayer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSetOtherPlayerPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelSummary As System.Windows.Forms.Panel
+    Public WithEvents LabelSummary As System.Windows.Forms.Label
+    Friend WithEvents PanelPlayback As System.Windows.Forms.Panel
+    Public WithEvents LabelPlayback As System.Windows.Forms.Label
+    Public WithEvents ButtonBrowsePlayback As System.Windows.Forms.Button
+
+End Class
