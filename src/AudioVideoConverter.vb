@@ -509,7 +509,7 @@ Public Class AudioVideoConverter
     ''' Only the four listed names change the priority, and any other string leaves the process at
     ''' its default. Failures are logged, never thrown.
     ''' </summary>
-    <Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.LinkDemand, Unrestricted:=True)> Private Shared Sub SetPriority(ByVal priority As String, ByVal myProcess As Process)
+    <Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.LinkDemand, Unrestricted:=True)> Friend Shared Sub SetPriority(ByVal priority As String, ByVal myProcess As Process)
         Dim exceptionMessage As String = ""
         Try
             Select Case priority

@@ -11,11 +11,6 @@ Partial Friend Class MainForm
 #End Region
 
 #Region "Properties"
-    ''' <summary>
-    ''' This holds the converter from the most recent ConvertFormat call. It is replaced, and the
-    ''' old one disposed, each time a conversion starts.
-    ''' </summary>
-    Private Property _Avc() As AudioVideoConverter
 #End Region
 
 #Region "Private Methods"
