@@ -310,7 +310,7 @@ Partial Friend Class MainForm
         ComboBoxDefinedFormat.Items.Add("MPEG1 (15:8 750x400)")
         ComboBoxDefinedFormat.Items.Add("MPEG1 (16:9 640x360)")
         ComboBoxDefinedFormat.Items.Add("MPEG1 (Custom Size)")
-        ComboBoxDefinedFormat.Items.Add("MPEG1 (Input Size/Aspect Ratio")
+        ComboBoxDefinedFormat.Items.Add("MPEG1 (Input Size/Aspect Ratio)")
         ComboBoxDefinedFormat.Items.Add("QuickTime MOV (4:3 480x360)")
         ComboBoxDefinedFormat.Items.Add("QuickTime MOV (4:3 640x480)")
         ComboBoxDefinedFormat.Items.Add("QuickTime MOV (15:8 480x272)")

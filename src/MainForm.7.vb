@@ -339,7 +339,7 @@ Partial Friend Class MainForm
                     _Avc.AudioVolume = _AudioVolume.ToString
                     _Avc.Deinterlace = True
 
-                Case "MPEG1 (Input Size/Aspect Ratio"
+                Case "MPEG1 (Input Size/Aspect Ratio)"
                     'Set file extension
                     _Extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
@@ -471,6 +471,16 @@ Partial Friend Class MainForm
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("640x480")
+                    _Avc.AudioVolume = _AudioVolume.ToString
+                    _Avc.Deinterlace = True
+                    _Avc.SameQuality = True
+
+                Case "Flash (15:8 480x272)"
+                    'Set file extension
+                    _Extension = ".flv"
+                    _Avc.VideoCodec = "flv"
+                    _Avc.VideoFrameRate = "29.97"
+                    _Avc.VideoSize = SetSize("480x272")
                     _Avc.AudioVolume = _AudioVolume.ToString
                     _Avc.Deinterlace = True
                     _Avc.SameQuality = True

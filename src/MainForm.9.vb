@@ -55,7 +55,9 @@ Partial Friend Class MainForm
     ''' Stores the default value of every setting, so GetSettings and ApplySettings then show them.
     ''' </summary>
     Private Sub SetDefaultSettings()
-        My.Settings.Reset()
+        For Each setting As Configuration.SettingsProperty In My.Settings.Properties
+            My.Settings(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
         My.Settings.Save()
     End Sub
 

@@ -1,0 +1,169 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program on one thread of its own, as it runs when started, answers its dialogs, and
+''' points its lookups of host programs at the stand-ins in stubs/.
+''' </summary>
+Friend NotInheritable Class Ui
+    Public Shared ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "mvc-tests-" & Guid.NewGuid().ToString("N"))
+    Public Shared ReadOnly HandedLog As String = Path.Combine(Work, "handed.log")
+    Public Shared ReadOnly Answered As New List(Of String)
+    Private Shared ReadOnly Invoker As Control
+    Private Shared ReadOnly Answers As New List(Of Func(Of Form, Boolean))
+
+    Shared Sub New()
+        Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
+        Directory.CreateDirectory(Work)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Work, "data"))
+        Environment.SetEnvironmentVariable("HOST_STANDIN_LOG", HandedLog)
+        Environment.SetEnvironmentVariable("ProgramFiles", Path.Combine(stubs, "ProgramFiles"))
+        Environment.SetEnvironmentVariable("windir", Path.Combine(stubs, "windir"))
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(stubs, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim ready As New ManualResetEvent(False)
+        Dim invokerControl As Control = Nothing
+        Dim uiThread As New Thread(
+            Sub()
+                invokerControl = New Control()
+                invokerControl.CreateControl()
+                Dim answerTimer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler answerTimer.Tick, AddressOf AnswerDialogs
+                answerTimer.Start()
+                ready.Set()
+                System.Windows.Forms.Application.Run()
+            End Sub)
+        uiThread.IsBackground = True
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.Start()
+        ready.WaitOne()
+        Invoker = invokerControl
+    End Sub
+
+    Public Shared Sub Run(ByVal action As Action)
+        Invoker.Invoke(action)
+    End Sub
+
+    Public Shared Function [Get](Of T)(ByVal getter As Func(Of T)) As T
+        Return CType(Invoker.Invoke(getter), T)
+    End Function
+
+    Public Shared Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 90)
+        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        Do Until [Get](condition)
+            If Date.Now > deadline Then Throw New TimeoutException("The program did not get there in time.")
+            Thread.Sleep(200)
+        Loop
+    End Sub
+
+    ''' <summary>The program's main window; call on the program's thread.</summary>
+    Public Shared ReadOnly Property Main As MainForm
+        Get
+            Return App.MyProject.Forms.MainForm
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts the program as a user does: the trial screen, then Continue. Unless kept, the settings
+    ''' are first set back to their defaults, with the folders in a work folder of the test.
+    ''' </summary>
+    Public Shared Function Start(Optional ByVal keepSettings As Boolean = False) As String
+        Dim folder As String = Path.Combine(Work, Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        SyncLock Answers
+            Answers.Clear()
+        End SyncLock
+        Run(Sub()
+                If Not keepSettings Then
+                    [Call]("SetDefaultSettings")
+                    App.MySettings.Default.LastOpenFolder = folder
+                    App.MySettings.Default.LastSaveFolder = folder
+                    App.MySettings.Default.LastPlaybackFolder = folder
+                    App.MySettings.Default.Save()
+                End If
+                App.MyProject.Forms.launcher.Show()
+                App.MyProject.Forms.launcher.Button2.PerformClick()
+            End Sub)
+        Return folder
+    End Function
+
+    ''' <summary>Ends the program through its window's close, answering No at the Quit prompt.</summary>
+    Public Shared Sub Quit()
+        Answer("No")
+        Run(Sub() Main.Close())
+    End Sub
+
+    ''' <summary>A short clip with picture and sound, made with ffmpeg's test sources.</summary>
+    Public Shared Function MakeClip(ByVal file As String, Optional ByVal seconds As Integer = 2) As String
+        Dim maker As Process = Process.Start(New ProcessStartInfo("ffmpeg", String.Format(
+            "-nostdin -loglevel error -y -f lavfi -i testsrc=size=160x120:rate=25 -f lavfi -i sine -t {0} ""{1}""", seconds, file)) With {.UseShellExecute = False})
+        maker.WaitForExit()
+        Return file
+    End Function
+
+    ''' <summary>Lines the host program stand-in of that role recorded.</summary>
+    Public Shared Function HandedTo(ByVal role As String) As List(Of String)
+        If Not File.Exists(HandedLog) Then Return New List(Of String)
+        Return File.ReadAllLines(HandedLog).Where(Function(l) l.StartsWith(role & vbTab)).Select(Function(l) l.Substring(role.Length + 1)).ToList()
+    End Function
+
+    Public Shared Function Field(ByVal name As String) As Object
+        Return GetType(MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main)
+    End Function
+
+    Public Shared Function [Call](ByVal name As String, ParamArray args() As Object) As Object
+        Return GetType(MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(Main, args)
+    End Function
+
+    ''' <summary>Clicks the button of that text in the next dialog that has one.</summary>
+    Public Shared Sub Answer(ByVal buttonText As String)
+        SyncLock Answers
+            Answers.Add(Function(dialog) ClickButton(dialog, buttonText))
+        End SyncLock
+    End Sub
+
+    ''' <summary>Picks that file or folder in the next file or folder dialog.</summary>
+    Public Shared Sub AnswerPath(ByVal pathToPick As String)
+        SyncLock Answers
+            Answers.Add(
+                Function(dialog)
+                    For Each child As Control In dialog.Controls
+                        If child.GetType() Is GetType(ComboBox) AndAlso CType(child, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then
+                            child.Text = pathToPick
+                            Return ClickButton(dialog, "Open")
+                        ElseIf child.GetType().Name = "FolderBrowserTreeView" Then
+                            child.GetType().GetProperty("SelectedPath", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(child, pathToPick)
+                            Return ClickButton(dialog, "OK")
+                        End If
+                    Next
+                    Return False
+                End Function)
+        End SyncLock
+    End Sub
+
+    Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        SyncLock Answers
+            If Answers.Count = 0 Then Return
+            For Each dialog As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+                If dialog.Visible AndAlso dialog.Modal AndAlso Answers(0)(dialog) Then
+                    Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Answered.Add(If(message Is Nothing, dialog.Text, CStr(message.GetValue(dialog))))
+                    Answers.RemoveAt(0)
+                    Return
+                End If
+            Next
+        End SyncLock
+    End Sub
+
+    Private Shared Function ClickButton(ByVal dialog As Control, ByVal buttonText As String) As Boolean
+        For Each child As Control In dialog.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = buttonText Then
+                CType(child, Button).PerformClick()
+                Return True
+            End If
+            If ClickButton(child, buttonText) Then Return True
+        Next
+        Return False
+    End Function
+End Class
