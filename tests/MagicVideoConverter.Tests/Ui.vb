@@ -74,6 +74,7 @@ Friend NotInheritable Class Ui
         SyncLock Answers
             Answers.Clear()
         End SyncLock
+        If [Get](Function() Main.Visible) Then Quit()
         Run(Sub()
                 If Not keepSettings Then
                     [Call]("SetDefaultSettings")
@@ -100,6 +101,15 @@ Friend NotInheritable Class Ui
             "-nostdin -loglevel error -y -f lavfi -i testsrc=size=160x120:rate=25 -f lavfi -i sine -t {0} ""{1}""", seconds, file)) With {.UseShellExecute = False})
         maker.WaitForExit()
         Return file
+    End Function
+
+    ''' <summary>What ffprobe reads of a file, e.g. "stream=width,height" or "format=duration".</summary>
+    Public Shared Function Probe(ByVal file As String, ByVal entries As String) As String
+        Dim prober As Process = Process.Start(New ProcessStartInfo("ffprobe", String.Format(
+            "-v error -show_entries {0} -of csv=p=0 ""{1}""", entries, file)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim result As String = prober.StandardOutput.ReadToEnd().Trim()
+        prober.WaitForExit()
+        Return result
     End Function
 
     ''' <summary>Lines the host program stand-in of that role recorded.</summary>
@@ -133,7 +143,7 @@ Friend NotInheritable Class Ui
                             child.Text = pathToPick
                             Return ClickButton(dialog, "Open")
                         ElseIf child.GetType().Name = "FolderBrowserTreeView" Then
-                            child.GetType().GetProperty("SelectedPath", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(child, pathToPick)
+                            CType(child.GetType().GetField("parentDialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(child), FolderBrowserDialog).SelectedPath = pathToPick
                             Return ClickButton(dialog, "OK")
                         End If
                     Next
