@@ -10,18 +10,18 @@ Imports System.Threading
 Friend NotInheritable Class Ui
     Public Shared ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "mvc-tests-" & Guid.NewGuid().ToString("N"))
     Public Shared ReadOnly HandedLog As String = Path.Combine(Work, "handed.log")
+    Public Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
     Public Shared ReadOnly Answered As New List(Of String)
     Private Shared ReadOnly Invoker As Control
     Private Shared ReadOnly Answers As New List(Of Func(Of Form, Boolean))
 
     Shared Sub New()
-        Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
         Directory.CreateDirectory(Work)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Work, "data"))
         Environment.SetEnvironmentVariable("HOST_STANDIN_LOG", HandedLog)
-        Environment.SetEnvironmentVariable("ProgramFiles", Path.Combine(stubs, "ProgramFiles"))
-        Environment.SetEnvironmentVariable("windir", Path.Combine(stubs, "windir"))
-        Environment.SetEnvironmentVariable("PATH", Path.Combine(stubs, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("ProgramFiles", Path.Combine(Stubs, "ProgramFiles"))
+        Environment.SetEnvironmentVariable("windir", Path.Combine(Stubs, "windir"))
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Stubs, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
         Dim ready As New ManualResetEvent(False)
         Dim invokerControl As Control = Nothing
         Dim uiThread As New Thread(
@@ -126,10 +126,17 @@ Friend NotInheritable Class Ui
         Return GetType(MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(Main, args)
     End Function
 
-    ''' <summary>Clicks the button of that text in the next dialog that has one.</summary>
+    ''' <summary>Clicks the button of that text in the next dialog that has one; Answered gets its message.</summary>
     Public Shared Sub Answer(ByVal buttonText As String)
         SyncLock Answers
-            Answers.Add(Function(dialog) ClickButton(dialog, buttonText))
+            Answers.Add(
+                Function(dialog)
+                    Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim text As String = If(message Is Nothing, dialog.Text, CStr(message.GetValue(dialog)))
+                    If Not ClickButton(dialog, buttonText) Then Return False
+                    Answered.Add(text)
+                    Return True
+                End Function)
         End SyncLock
     End Sub
 
@@ -157,8 +164,6 @@ Friend NotInheritable Class Ui
             If Answers.Count = 0 Then Return
             For Each dialog As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
                 If dialog.Visible AndAlso dialog.Modal AndAlso Answers(0)(dialog) Then
-                    Dim message As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    Answered.Add(If(message Is Nothing, dialog.Text, CStr(message.GetValue(dialog))))
                     Answers.RemoveAt(0)
                     Return
                 End If
