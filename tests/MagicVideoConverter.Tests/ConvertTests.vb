@@ -95,8 +95,8 @@ Public Class ConvertTests
         OpenVideo(Ui.MakeClip(Path.Combine(folder, "long.avi"), 125))
         Assert.Equal("Converted: long.avi to "".mp4""", ConvertAndWait())
         Dim output As String = Path.Combine(folder, "long-1.mp4")
-        Assert.Equal("480,360", Ui.Probe(output, "stream=width,height").Split({vbLf}, StringSplitOptions.None)(0))
-        Assert.InRange(Double.Parse(Ui.Probe(output, "format=duration"), Globalization.CultureInfo.InvariantCulture), 119.0, 120.5)
+        Assert.Equal("480,360", Ui.Probe(output, "stream=width,height")(0))
+        Assert.InRange(Double.Parse(Ui.Probe(output, "format=duration")(0), Globalization.CultureInfo.InvariantCulture), 119.0, 120.5)
         Assert.Contains("Conversion complete for ""long.avi", LogText())
         Ui.Quit()
     End Sub
@@ -110,7 +110,7 @@ Public Class ConvertTests
                    Ui.Main.ComboBoxStandardFormat.SelectedItem = "PAL-VCD"
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mpg""", ConvertAndWait())
-        Assert.Equal("352,288", Ui.Probe(Path.Combine(folder, "clip.mpg"), "stream=width,height").Split({vbLf}, StringSplitOptions.None)(0))
+        Assert.Equal("352,288", Ui.Probe(Path.Combine(folder, "clip.mpg"), "stream=width,height")(0))
         Ui.Quit()
     End Sub
 
@@ -130,7 +130,7 @@ Public Class ConvertTests
                    Ui.Main.CheckBoxSameQuality.Checked = True
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mov""", ConvertAndWait())
-        Assert.Equal("160,120,1", String.Join(",", Ui.Probe(Path.Combine(folder, "clip.mov"), "stream=width,height,channels").Split({vbLf}, StringSplitOptions.None)).Replace(",,", ",").Trim(","c))
+        Assert.Equal({"160,120", "1"}, Ui.Probe(Path.Combine(folder, "clip.mov"), "stream=width,height,channels"))
         Ui.Quit()
     End Sub
 

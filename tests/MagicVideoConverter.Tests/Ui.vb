@@ -103,11 +103,11 @@ Friend NotInheritable Class Ui
         Return file
     End Function
 
-    ''' <summary>What ffprobe reads of a file, e.g. "stream=width,height" or "format=duration".</summary>
-    Public Shared Function Probe(ByVal file As String, ByVal entries As String) As String
+    ''' <summary>What ffprobe reads of a file, a line a stream, e.g. "stream=width,height" or "format=duration".</summary>
+    Public Shared Function Probe(ByVal file As String, ByVal entries As String) As String()
         Dim prober As Process = Process.Start(New ProcessStartInfo("ffprobe", String.Format(
             "-v error -show_entries {0} -of csv=p=0 ""{1}""", entries, file)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim result As String = prober.StandardOutput.ReadToEnd().Trim()
+        Dim result() As String = prober.StandardOutput.ReadToEnd().Trim().Split({vbLf}, StringSplitOptions.None)
         prober.WaitForExit()
         Return result
     End Function
