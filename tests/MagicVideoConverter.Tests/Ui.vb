@@ -21,7 +21,6 @@ Friend NotInheritable Class Ui
         Environment.SetEnvironmentVariable("HOST_STANDIN_LOG", HandedLog)
         Environment.SetEnvironmentVariable("ProgramFiles", Path.Combine(Stubs, "ProgramFiles"))
         Environment.SetEnvironmentVariable("windir", Path.Combine(Stubs, "windir"))
-        Environment.SetEnvironmentVariable("PATH", Path.Combine(Stubs, "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
         Dim ready As New ManualResetEvent(False)
         Dim invokerControl As Control = Nothing
         Dim uiThread As New Thread(
