@@ -7,9 +7,6 @@ Imports System.Windows.Forms.Timer
 
 Public Class AudioVideoConverter
 
-    ''' <summary>
-    ''' Used both to start the encoder and, without ".exe", as the process name polled on each tick.
-    ''' </summary>
     Private Const FFMPEG As String = "ffmpeg.exe"
     Private WithEvents TimerConvert As Timer
     Private _AudioBitrate As String
@@ -20,6 +17,7 @@ Public Class AudioVideoConverter
     Private _AudioVolume As String
     Private _DeInterlace As Boolean
     Private _DestinationFile As String
+    Private _FfmpegProcess As Process
     Private _ForceFormat As String
     Private _GroupOfPictureSize As String
     Private _MaxVideoBitrate As String
@@ -294,6 +292,15 @@ Public Class AudioVideoConverter
         End Set
     End Property
 
+    ''' <summary>
+    ''' True while the encoder this instance started is still running.
+    ''' </summary>
+    Public ReadOnly Property EncoderRunning As Boolean
+        Get
+            Return _FfmpegProcess IsNot Nothing AndAlso Not _FfmpegProcess.HasExited
+        End Get
+    End Property
+
     Public Property Priority As String
         Get
             Return _Priority
@@ -309,7 +316,7 @@ Public Class AudioVideoConverter
     ''' </summary>
     <Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.LinkDemand, Unrestricted:=True)> Public Sub ConvertMedia(ByVal overwrite As Boolean)
         ' Check for valid files
-        CheckFiles()
+        If Not CheckFiles() Then Exit Sub
 
         ' Initialize command string
         Dim ffmpegCommand As String
@@ -435,6 +442,16 @@ Public Class AudioVideoConverter
         Catch ex As Exception
         End Try
 
+        ' End the encoder this instance started, so it stops writing the output
+        If _FfmpegProcess IsNot Nothing Then
+            Try
+                _FfmpegProcess.Kill()
+            Catch ex As Exception
+            End Try
+            _FfmpegProcess.Dispose()
+            _FfmpegProcess = Nothing
+        End If
+
         RaiseEvent Complete(Me, New CompleteEventArgs(True))
 
     End Sub
@@ -451,6 +468,7 @@ Public Class AudioVideoConverter
             psInfo.WindowStyle = ProcessWindowStyle.Hidden
             ' Start ffmpeg process
             myProcess = Process.Start(psInfo)
+            _FfmpegProcess = myProcess
 
             ' Check for valid priority
             If myProcess.HasExited = False And Not String.IsNullOrEmpty(_Priority) Then
@@ -480,8 +498,8 @@ Public Class AudioVideoConverter
 
     End Sub
 
-    Private Sub CheckFiles()
-        ' Method to check source, destination filenames and ffmpeg.exe -They exist
+    Private Function CheckFiles() As Boolean
+        ' Method to check source, destination filenames and ffmpeg.exe -They exist; False when one is missing
         Try
             ' This path must name the same file as FFMPEG, which ProcessCommand starts.
             If Not File.Exists(My.Application.Info.DirectoryPath & "\ffmpeg.exe") Then
@@ -497,13 +515,15 @@ Public Class AudioVideoConverter
             If String.IsNullOrEmpty(_DestinationFile) Then
                 Throw New ArgumentException("No destination filename defined")
             End If
+            Return True
         Catch ex As ArgumentException
             RaiseEvent ErrorState(Me, New ErrorStateEventArgs(True, ex.Message))
         Catch ioex As IOException
             RaiseEvent ErrorState(Me, New ErrorStateEventArgs(True, ioex.Message))
         End Try
 
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' Only the four listed names change the priority, and any other string leaves the process at
@@ -568,20 +588,18 @@ Public Class AudioVideoConverter
     End Function
 
     ''' <summary>
-    ''' Runs every 500 ms once a conversion has started, until it sees no ffmpeg process left or
-    ''' hits an InvalidOperationException.
+    ''' Runs every 500 ms once a conversion has started, until the encoder this instance started has
+    ''' exited or an InvalidOperationException is hit. An instance with no running conversion does
+    ''' nothing, though the timer it shares with MainForm ticks for the next one.
     ''' </summary>
     Private Sub TimerConvert_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerConvert.Tick
         'Timer method checks whether the process is still running and notifies main form for progress update
-        Dim ffmpegProcessList As Process()
+        If _FfmpegProcess Is Nothing Then Exit Sub
 
         Try
-            ' Counts every running process named ffmpeg, not only the one started here, so the
-            ' conversion is seen as finished only when no ffmpeg process is left on the machine.
-            ffmpegProcessList = Process.GetProcessesByName(FFMPEG.Replace(".exe", ""))
-
-            'Checks if ffmpeg process exists
-            If ffmpegProcessList.Length <> 0 Then
+            ' Only the encoder started here is watched, so other ffmpeg processes on the machine
+            ' do not hold up the end of this conversion.
+            If Not _FfmpegProcess.HasExited Then
                 ' Progress is a tick counter, not a measured percentage: at 500 ms per tick it
                 ' climbs from 1 to 100 and wraps to 0, one cycle about every 50 seconds.
                 _Progress += 1
@@ -593,7 +611,7 @@ Public Class AudioVideoConverter
                 ' Conversion is in progress
                 RaiseEvent Converting(Me, New ConvertingEventArgs(_Progress))
 
-            ElseIf ffmpegProcessList.Length = 0 And Not String.IsNullOrEmpty(_DestinationFile) Then
+            ElseIf Not String.IsNullOrEmpty(_DestinationFile) Then
                 ' If no destination file exists, nothing is logged, but the completion events
                 ' below still fire.
                 If File.Exists(_DestinationFile) Then
@@ -671,6 +689,8 @@ Public Class AudioVideoConverter
                 _AudioChannels = ""
                 _DeInterlace = False
                 _SameQuality = False
+                If _FfmpegProcess IsNot Nothing Then _FfmpegProcess.Dispose()
+                _FfmpegProcess = Nothing
             End If
             ' Process has not yet been created, hence do wait.
         Catch argex As ArgumentException

@@ -19,6 +19,7 @@ Public NotInheritable Class Log
         Try
             If _LogStream IsNot Nothing Then
                 _LogStream.Close()
+                _LogStream = Nothing
             End If
 
             If System.IO.Directory.Exists(_AppDataFolder) = False Then
@@ -44,6 +45,7 @@ Public NotInheritable Class Log
             End If
 
             _LogStream = New StreamWriter(_LogFile, True)
+            _LogStream.AutoFlush = True
             ' Timestamp the app start
             AppendLog("Opened Log")
         Catch ex As System.IO.FileNotFoundException
@@ -86,6 +88,7 @@ Public NotInheritable Class Log
         Try
             If _LogStream IsNot Nothing Then
                 _LogStream.Close()
+                _LogStream = Nothing
             End If
         Catch ex As System.IO.IOException
             ' the stream couldn't be closed
@@ -125,6 +128,7 @@ Public NotInheritable Class Log
         Try
             If _LogStream IsNot Nothing Then
                 _LogStream.Close()
+                _LogStream = Nothing
             End If
 
             If System.IO.Directory.Exists(_AppDataFolder) = False Then
@@ -140,6 +144,7 @@ Public NotInheritable Class Log
             End If
 
             _LogStream = New StreamWriter(_LogFile, True)
+            _LogStream.AutoFlush = True
             AppendLog("Opened Log")
         Catch ex As System.IO.FileNotFoundException
             ' _LogFile couldn't be created

@@ -23,9 +23,10 @@ Partial Class MainForm
                 System.Diagnostics.Process.Start("http://www.videoconverter.example/best-video-converter.htm")
             End If
         End If
-        ' Closing is cancelled for Application.Exit calls, and for user closes while _EnableExit
-        ' is False, whatever the answer to the Quit prompt was.
-        If e.CloseReason = System.Windows.Forms.CloseReason.ApplicationExitCall _
+        ' Closing is cancelled when the answer to the Quit prompt is No, for Application.Exit calls,
+        ' and for user closes while _EnableExit is False.
+        If DialogResult = System.Windows.Forms.DialogResult.No _
+            Or e.CloseReason = System.Windows.Forms.CloseReason.ApplicationExitCall _
             Or (e.CloseReason = System.Windows.Forms.CloseReason.UserClosing And _EnableExit = False) Then
             e.Cancel = True
         Else
@@ -416,10 +417,9 @@ Partial Class MainForm
         If e.Complete And Not _Completed Then
             _Completed = True
 
-            ' This loops until InstanceNumber("ffmpeg") reports zero, checking every 50 ms while
-            ' still pumping messages, so nothing below runs while such a process is counted; if
-            ' the count never reaches zero, this handler never returns.
-            Do While (InstanceNumber("ffmpeg") <> 0)
+            ' This loops until the encoder the converter started has exited, checking every 50 ms
+            ' while still pumping messages, so nothing below runs while it is still writing.
+            Do While (_Avc.EncoderRunning)
                 Thread.Sleep(50)
                 Application.DoEvents()
             Loop
@@ -771,7 +771,6 @@ Partial Class MainForm
                 "WAVE (*.wav)|*.wav"
 
             If .ShowDialog = DialogResult.OK Then
-                _InputFile = .FileName
                 _LastPlaybackFolder = Path.GetDirectoryName(.FileName)
                 _PlaybackFile = .FileName
                 ToolStripStatusLabelIcon.Visible = True

@@ -129,10 +129,10 @@ Partial Friend Class MainForm
         End If
 
         If String.IsNullOrEmpty(TextBoxOutputFileName.Text) = False Then
-            ' This rebuilds the name from the input base name alone, so any "-1" suffix added by
-            ' the save-to-source handler is dropped here. If _InputFile is empty while the box has
-            ' text, the name becomes just the extension.
-            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & _OutputExtension ' remove the extension and add new one
+            ' This rebuilds the name from the input base name and the current "-1" suffix, so the
+            ' output never takes the input's own name. If _InputFile is empty while the box has
+            ' text, the name becomes just the suffix and the extension.
+            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & FileNameAdd & _OutputExtension ' remove the extension and add new one
             ' _OutputFile is the folder text, a backslash and the file name. For example, "D:\out"
             ' and "clip.mp4" give "D:\out\clip.mp4". It is only refreshed when the name box is not
             ' empty.
@@ -163,7 +163,7 @@ Partial Friend Class MainForm
         ' This has the same rule as the defined format handler: the base name is rebuilt from
         ' _InputFile, and _OutputFile follows the current folder text.
         If String.IsNullOrEmpty(TextBoxOutputFileName.Text) = False Then
-            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & _OutputExtension ' remove the extension and add new one
+            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & FileNameAdd & _OutputExtension ' remove the extension and add new one
             _OutputFile = TextBoxOutputFolder.Text & "\" & TextBoxOutputFileName.Text
         End If
     End Sub
@@ -190,7 +190,7 @@ Partial Friend Class MainForm
         ' This has the same rule as the other format handlers, so all three leave the name box and
         ' _OutputFile in the same state.
         If String.IsNullOrEmpty(TextBoxOutputFileName.Text) = False Then
-            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & _OutputExtension ' remove the extension and add new one
+            TextBoxOutputFileName.Text = Path.GetFileNameWithoutExtension(_InputFile) & FileNameAdd & _OutputExtension ' remove the extension and add new one
             _OutputFile = TextBoxOutputFolder.Text & "\" & TextBoxOutputFileName.Text
         End If
     End Sub
@@ -570,11 +570,8 @@ Partial Friend Class MainForm
         ComboBoxExtension.Items.Add(".swf")
         ComboBoxExtension.Items.Add(".wav")
         ComboBoxExtension.Items.Add(".wm")
-        ComboBoxExtension.Items.Add(".wm")
-        ComboBoxExtension.Items.Add(".wma")
         ComboBoxExtension.Items.Add(".wma")
         ComboBoxExtension.Items.Add(".wms")
-        ComboBoxExtension.Items.Add(".wmv")
         ComboBoxExtension.Items.Add(".wmv")
         ComboBoxExtension.Items.Add(".wmz")
     End Sub

@@ -508,11 +508,11 @@ Partial Friend Class MainForm
                 End If
             End If
             ' The output path is rebuilt only when an output name is present. For example,
-            ' "C:\Out" and "clip.mp4" give "C:\Out\clip.mp4". An empty name leaves _OutputFile
+            ' "C:\Out" and "clip-1.mp4" give "C:\Out\clip-1.mp4". An empty name leaves _OutputFile
             ' unchanged.
             If Not String.IsNullOrEmpty(TextBoxOutputFileName.Text) Then
                 TextBoxOutputFileName.Text = _
-                    Path.GetFileNameWithoutExtension(_InputFile) & _
+                    Path.GetFileNameWithoutExtension(_InputFile) & FileNameAdd & _
                     _OutputExtension
                 _OutputFile = _
                     TextBoxOutputFolder.Text & "\" & TextBoxOutputFileName.Text
@@ -542,7 +542,7 @@ Partial Friend Class MainForm
                 'If batch converting
                 _OutputExtension = _
                     ReturnConversionExtension( _
-                        ComboBoxDefinedFormat.Text)
+                        ComboBoxStandardFormat.Text)
                 If Not String.IsNullOrEmpty(_InputFile) Then
                     ToolStripStatusLabelIcon.Visible = True
                     ToolStripStatusLabelConversionStatus.Text _
@@ -557,7 +557,7 @@ Partial Friend Class MainForm
             Else
                 'Not batch converting
                 _OutputExtension = _
-                    ReturnConversionExtension(ComboBoxDefinedFormat.Text)
+                    ReturnConversionExtension(ComboBoxStandardFormat.Text)
                 If Not String.IsNullOrEmpty(_InputFile) Then
                     ToolStripStatusLabelIcon.Visible = True
                     ToolStripStatusLabelConversionStatus.Text _
@@ -572,7 +572,7 @@ Partial Friend Class MainForm
             End If
             If Not String.IsNullOrEmpty(TextBoxOutputFileName.Text) Then
                 TextBoxOutputFileName.Text = _
-                    Path.GetFileNameWithoutExtension(_InputFile) & _
+                    Path.GetFileNameWithoutExtension(_InputFile) & FileNameAdd & _
                     _OutputExtension
                 _OutputFile = _
                     TextBoxOutputFolder.Text & "\" & TextBoxOutputFileName.Text

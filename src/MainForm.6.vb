@@ -37,15 +37,15 @@ Partial Friend Class MainForm
             For Each fi In folderInfo.GetFiles("*.*")
                 If _
                 fi.Extension.ToLower = ".mov" Or
-                fi.Extension = ".flv" Or
-                fi.Extension = ".mpg" Or
-                fi.Extension = ".avi" Or
-                fi.Extension = ".mpeg" Or
-                fi.Extension = ".m4v" Or
-                fi.Extension = ".mp4" Or
-                fi.Extension = ".wav" Or
-                fi.Extension = ".mp3" Or
-                fi.Extension = ".wmv" Then
+                fi.Extension.ToLower = ".flv" Or
+                fi.Extension.ToLower = ".mpg" Or
+                fi.Extension.ToLower = ".avi" Or
+                fi.Extension.ToLower = ".mpeg" Or
+                fi.Extension.ToLower = ".m4v" Or
+                fi.Extension.ToLower = ".mp4" Or
+                fi.Extension.ToLower = ".wav" Or
+                fi.Extension.ToLower = ".mp3" Or
+                fi.Extension.ToLower = ".wmv" Then
                     files.Add(fi.FullName)
                 End If
             Next
@@ -57,6 +57,7 @@ Partial Friend Class MainForm
                                 My.Application.Info.Title,
                                 MessageBoxButtons.OK,
                                 MessageBoxIcon.Information)
+                EnableControls(True, True, "")
                 Exit Sub
             End If
 
@@ -78,10 +79,10 @@ Partial Friend Class MainForm
                 _InputFile = currentFile
 
                 ' A file is skipped only when saving to the source folder and either its extension
-                ' already matches the output extension or a same-named output file exists.
+                ' already matches the output extension or a same-named output file exists there.
                 If _
                 (Path.GetExtension(_InputFile).ToLower = _OutputExtension.ToLower Or
-                 File.Exists(Path.GetFileNameWithoutExtension(_InputFile) & _OutputExtension)) And _
+                 File.Exists(Path.GetDirectoryName(_InputFile) & "\" & Path.GetFileNameWithoutExtension(_InputFile) & _OutputExtension)) And _
                     _SaveToSourceFolder _
                     Then
                     ToolStripStatusLabelIcon.Visible = True
@@ -92,6 +93,7 @@ Partial Friend Class MainForm
 
                     TextBoxInputFileName.Text = Path.GetFileName(_InputFile)
                     TextBoxOutputFileName.Text = "Skipped"
+                    _OutputFileBytes = 0
 
                     ' The short pause keeps the "Skipping" message visible before the next file
                     ' replaces it.
@@ -119,8 +121,9 @@ Partial Friend Class MainForm
 
                     TextBoxInputFileName.Text = Path.GetFileName(_InputFile)
 
-                    ' Adds "-1" until the output name is free. For example, if "clip.mp4" exists,
-                    ' the name becomes "clip-1.mp4", then "clip-1-1.mp4".
+                    ' Starts each file at "-1" and adds "-1" until the output name is free. For
+                    ' example, if "clip-1.mp4" exists, the name becomes "clip-1-1.mp4".
+                    FileNameAdd = "-1"
                     While _
                     File.Exists(TextBoxOutputFolder.Text & "\" & Path.GetFileNameWithoutExtension(_InputFile) &
                                 FileNameAdd & _OutputExtension)

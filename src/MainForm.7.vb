@@ -44,7 +44,7 @@ Partial Friend Class MainForm
                     _Avc.AudioCodec = "pcm_s16le"
                     _Avc.AudioBitrate = "128"
                     _Avc.AudioChannels = "2"
-                    _Avc.AudioSamples = "41000"
+                    _Avc.AudioSamples = "44100"
                     ' The volume is passed as the text of the integer field, for example 256
                     ' becomes "256".
                     _Avc.AudioVolume = _AudioVolume.ToString

@@ -15,7 +15,7 @@ Partial Friend Class MainForm
         Dim extension As String
         Dim isSupported As Boolean = False
 
-        extension = Path.GetExtension(fileName)
+        extension = Path.GetExtension(fileName).ToLower
 
         ' An extension not listed here leaves isSupported False for every player.
         Select Case extension
@@ -124,6 +124,8 @@ Partial Friend Class MainForm
             Case ".mpv2", ".mqv"
                 If player = MediaPlayer.WindowsMedia Then
                     isSupported = True
+                ElseIf player = MediaPlayer.QuickTime And extension = ".mqv" Then
+                    isSupported = True
                 Else
                     isSupported = False
                 End If
@@ -176,7 +178,7 @@ Partial Friend Class MainForm
         Dim extension As String
         Dim selectedPlayer As MediaPlayer
 
-        extension = Path.GetExtension(fileName)
+        extension = Path.GetExtension(fileName).ToLower
 
         ' An extension not listed here never assigns selectedPlayer, so the zero value of
         ' MediaPlayer is returned.

@@ -82,7 +82,7 @@ Public Class ConvertTests
                    For Each format As String In Ui.Main.ComboBoxDefinedFormat.Items
                        Ui.Main.ComboBoxDefinedFormat.SelectedItem = format
                        Dim expected As String = extensions(format.Split(" "c)(0))
-                       Assert.Equal(format & ": clip" & expected, format & ": " & Ui.Main.TextBoxOutputFileName.Text)
+                       Assert.Equal(format & ": clip-1" & expected, format & ": " & Ui.Main.TextBoxOutputFileName.Text)
                    Next
                End Sub)
         Ui.WaitUntil(Function() Ui.Main.ComboBoxCodec.Enabled AndAlso Ui.Main.ComboBoxExtension.Enabled, 5)
@@ -93,7 +93,13 @@ Public Class ConvertTests
     Public Sub ConvertOneFileKeepsTheTrialLimitAndLogsIt()
         Dim folder As String = Ui.Start()
         OpenVideo(Ui.MakeClip(Path.Combine(folder, "long.avi"), 125))
-        Assert.Equal("Converted: long.avi to "".mp4""", ConvertAndWait())
+        Dim otherEncoder As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-nostdin -loglevel error -re -f lavfi -i nullsrc -t 60 -f null -") With {.UseShellExecute = False})
+        Try
+            Assert.Equal("Converted: long.avi to "".mp4""", ConvertAndWait())
+            Assert.False(otherEncoder.HasExited)
+        Finally
+            otherEncoder.Kill()
+        End Try
         Dim output As String = Path.Combine(folder, "long-1.mp4")
         Assert.Equal("480,360", Ui.Probe(output, "stream=width,height")(0))
         Assert.InRange(Double.Parse(Ui.Probe(output, "format=duration")(0), Globalization.CultureInfo.InvariantCulture), 119.0, 120.5)
@@ -108,9 +114,13 @@ Public Class ConvertTests
         Ui.Run(Sub()
                    Ui.Main.RadioButtonEnableStandardFormat.Checked = True
                    Ui.Main.ComboBoxStandardFormat.SelectedItem = "PAL-VCD"
+                   Ui.Main.RadioButtonEnableDefinedFormat.Checked = True
+                   Assert.Equal("clip-1.mp4", Ui.Main.TextBoxOutputFileName.Text)
+                   Ui.Main.RadioButtonEnableStandardFormat.Checked = True
+                   Assert.Equal("clip-1.mpg", Ui.Main.TextBoxOutputFileName.Text)
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mpg""", ConvertAndWait())
-        Assert.Equal("352,288", Ui.Probe(Path.Combine(folder, "clip.mpg"), "stream=width,height")(0))
+        Assert.Equal("352,288", Ui.Probe(Path.Combine(folder, "clip-1.mpg"), "stream=width,height")(0))
         Ui.Quit()
     End Sub
 
@@ -130,7 +140,7 @@ Public Class ConvertTests
                    Ui.Main.CheckBoxSameQuality.Checked = True
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mov""", ConvertAndWait())
-        Assert.Equal({"160,120", "1"}, Ui.Probe(Path.Combine(folder, "clip.mov"), "stream=width,height,channels"))
+        Assert.Equal({"160,120", "1"}, Ui.Probe(Path.Combine(folder, "clip-1.mov"), "stream=width,height,channels"))
         Ui.Quit()
     End Sub
 
@@ -145,6 +155,15 @@ Public Class ConvertTests
                End Sub)
         Assert.Equal("Conversion Failed: clip.avi to "".mov""", ConvertAndWait())
         Assert.Contains("Conversion Failed: clip.avi", LogText())
+        Dim encoder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ffmpeg.exe")
+        Ui.WaitUntil(Function() Not Ui.Main.ButtonConvert.Enabled, 10)
+        OpenVideo(Path.Combine(folder, "clip.avi"))
+        File.Move(encoder, encoder & ".away")
+        Try
+            Assert.Equal("Unable to locate ffmpeg.exe", ConvertAndWait())
+        Finally
+            File.Move(encoder & ".away", encoder)
+        End Try
         Ui.Quit()
     End Sub
 
@@ -158,7 +177,7 @@ Public Class ConvertTests
                    GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ui.Main.TrackBarVolume, {EventArgs.Empty})
                End Sub)
         Assert.Equal("Converted: clip.avi to "".wav""", ConvertAndWait())
-        Dim samples() As Byte = File.ReadAllBytes(Path.Combine(folder, "clip.wav"))
+        Dim samples() As Byte = File.ReadAllBytes(Path.Combine(folder, "clip-1.wav"))
         Assert.True(samples.Length > 100000)
         Assert.All(samples.Skip(samples.Length \ 2).Take(1000), Sub(b) Assert.Equal(0, b))
         Ui.Quit()
@@ -167,11 +186,15 @@ Public Class ConvertTests
     <Fact>
     Public Sub BatchConvertsEveryMediaFileAndSkipsWhatIsAlreadyTheTarget()
         Dim folder As String = Ui.Start()
+        Dim empty As String = Directory.CreateDirectory(Path.Combine(folder, "empty")).FullName
         Dim batch As String = Directory.CreateDirectory(Path.Combine(folder, "batch")).FullName
-        Ui.MakeClip(Path.Combine(batch, "a.avi"))
-        Ui.MakeClip(Path.Combine(batch, "b.mov"))
-        Ui.MakeClip(Path.Combine(batch, "c.mp4"))
+        For Each clip As String In {"a.avi", "b.mov", "b.mp4", "c.mp4", "D.AVI"}
+            Ui.MakeClip(Path.Combine(batch, clip))
+        Next
         File.WriteAllText(Path.Combine(batch, "notes.txt"), "not a video")
+        Ui.AnswerPath(empty)
+        Ui.Answer("OK")
+        Ui.Answer("OK")
         Ui.AnswerPath(batch)
         Ui.Answer("OK")
         Ui.Run(Sub()
@@ -180,9 +203,12 @@ Public Class ConvertTests
                    Assert.True(Ui.Main.CheckBoxBatchConvert.Checked)
                    Ui.Main.ButtonBrowseInput.PerformClick()
                    Ui.Main.MenuConvert.PerformClick()
+                   Assert.True(Ui.Main.ButtonBrowseInput.Enabled)
+                   Ui.Main.ButtonBrowseInput.PerformClick()
+                   Ui.Main.MenuConvert.PerformClick()
                    Assert.Equal("Batch Conversion Complete", Ui.Main.ToolStripStatusLabelConversionStatus.Text)
                End Sub)
-        Assert.Equal({"a-1.mp4", "a.avi", "b-1.mp4", "b.mov", "c.mp4", "notes.txt"}, Directory.GetFiles(batch).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal))
+        Assert.Equal({"D-1.mp4", "D.AVI", "a-1.mp4", "a.avi", "b.mov", "b.mp4", "c.mp4", "notes.txt"}, Directory.GetFiles(batch).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal))
         Dim text As String = LogText()
         Assert.Contains("Batch Conversion Began.", text)
         Assert.Contains("Batch Conversion Complete, ", text)

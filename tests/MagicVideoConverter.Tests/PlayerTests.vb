@@ -28,6 +28,10 @@ Public Class PlayerTests
         Ui.WaitUntil(Function() Ui.Main.ButtonPlay.Enabled, 5)
         Ui.Run(Sub() Ui.Main.ButtonPlay.PerformClick())
         Play(flash)
+        Ui.Run(Sub()
+                   Ui.Main.ComboBoxDefinedFormat.SelectedItem = "WAVE Sound (WAV)"
+                   Assert.Equal("Loaded to Convert: clip.avi to "".wav""", Ui.Main.ToolStripStatusLabelConversionStatus.Text)
+               End Sub)
         Ui.WaitUntil(Function() Ui.HandedTo("wmplayer.exe").Contains(clip) AndAlso Ui.HandedTo("FLVPlayer.exe").Contains(flash), 10)
         Ui.Quit()
     End Sub
@@ -94,12 +98,24 @@ Public Class PlayerTests
                    Log.AppendLog("before clearing")
                    Ui.Main.MenuClearLog.PerformClick()
                    Log.CloseLog()
+                   Assert.False(Log.AppendLog("after closing"))
+                   Assert.False(Log.ViewLog())
                End Sub)
         Assert.Contains("before clearing", File.ReadAllText(logFile & ".bak"))
         Assert.DoesNotContain("before clearing", File.ReadAllText(logFile))
         File.AppendAllText(logFile, New String("x"c, 49153))
         Ui.Run(Sub() Log.OpenLog())
         Assert.True(New FileInfo(logFile & ".bak").Length > 49152)
+        File.Delete(logFile & ".bak")
+        Directory.CreateDirectory(logFile & ".bak")
+        Try
+            Ui.Run(Sub()
+                       Assert.False(Log.ClearLog())
+                       Assert.False(Log.AppendLog("after a failed clear"))
+                   End Sub)
+        Finally
+            Directory.Delete(logFile & ".bak")
+        End Try
         Ui.Quit()
         Assert.True(New FileInfo(logFile).Length < 1000)
     End Sub

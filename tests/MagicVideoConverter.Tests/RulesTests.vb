@@ -35,6 +35,16 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub PlayerRulesIgnoreTheCaseOfTheExtension()
+        Dim file As String = Ui.MakeClip(Path.Combine(Ui.Start(), "CLIP.FLV"))
+        Ui.Run(Sub()
+                   Assert.Equal(MediaPlayer.FlvPlayer, Ui.Call("AutoSelectPlayer", file))
+                   Assert.True(CBool(Ui.Call("IsFileSupported", file, MediaPlayer.FlvPlayer)))
+               End Sub)
+        Ui.Quit()
+    End Sub
+
+    <Fact>
     Public Sub OutputSizeFollowsTheChosenMultipleOrCustomSize()
         Ui.Start()
         Ui.Run(Sub()

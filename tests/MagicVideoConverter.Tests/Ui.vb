@@ -88,10 +88,17 @@ Friend NotInheritable Class Ui
         Return folder
     End Function
 
-    ''' <summary>Ends the program through its window's close, answering No at the Quit prompt.</summary>
+    ''' <summary>
+    ''' Ends the program from outside, as Ctrl+C does in its terminal: No at the Quit prompt keeps
+    ''' the window, and Yes cannot end it under Mono (README, Known limit).
+    ''' </summary>
     Public Shared Sub Quit()
         Answer("No")
-        Run(Sub() Main.Close())
+        Run(Sub()
+                Log.CloseLog()
+                Main.Dispose()
+                App.MyProject.Forms.launcher.Dispose()
+            End Sub)
     End Sub
 
     ''' <summary>A short clip with picture and sound, made with ffmpeg's test sources.</summary>
