@@ -7,6 +7,9 @@ Imports System.Windows.Forms.Timer
 
 Public Class AudioVideoConverter
 
+    ''' <summary>
+    ''' The encoder beside the program, which ProcessCommand starts.
+    ''' </summary>
     Private Const FFMPEG As String = "ffmpeg.exe"
     Private WithEvents TimerConvert As Timer
     Private _AudioBitrate As String
