@@ -93,7 +93,7 @@ Public Class ConvertTests
     Public Sub ConvertOneFileKeepsTheTrialLimitAndLogsIt()
         Dim folder As String = Ui.Start()
         OpenVideo(Ui.MakeClip(Path.Combine(folder, "long.avi"), 125))
-        Dim otherEncoder As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-nostdin -loglevel error -re -f lavfi -i nullsrc -t 60 -f null -") With {.UseShellExecute = False})
+        Dim otherEncoder As Process = Ui.OtherEncoder()
         Try
             Assert.Equal("Converted: long.avi to "".mp4""", ConvertAndWait())
             Assert.False(otherEncoder.HasExited)

@@ -92,7 +92,7 @@ Public Class StartTests
     <Fact>
     Public Sub PriorityMenuChecksOneItemAndSetsRunningEncoder()
         Ui.Start()
-        Dim encoder As Process = Process.Start(New ProcessStartInfo("ffmpeg", "-nostdin -loglevel error -f lavfi -i nullsrc -t 60 -f null -") With {.UseShellExecute = False})
+        Dim encoder As Process = Ui.OtherEncoder()
         Try
             Ui.Run(Sub() Ui.Main.MenuBelowNormal.PerformClick())
             encoder.Refresh()

@@ -93,6 +93,7 @@ Friend NotInheritable Class Ui
     ''' the window, and Yes cannot end it under Mono (README, Known limit).
     ''' </summary>
     Public Shared Sub Quit()
+        ' Disposing the window still raises its Quit prompt under Mono.
         Answer("No")
         Run(Sub()
                 Log.CloseLog()
@@ -107,6 +108,11 @@ Friend NotInheritable Class Ui
             "-nostdin -loglevel error -y -f lavfi -i testsrc=size=160x120:rate=25 -f lavfi -i sine -t {0} ""{1}""", seconds, file)) With {.UseShellExecute = False})
         maker.WaitForExit()
         Return file
+    End Function
+
+    ''' <summary>An ffmpeg of somebody else's, running at real speed for a minute.</summary>
+    Public Shared Function OtherEncoder() As Process
+        Return Process.Start(New ProcessStartInfo("ffmpeg", "-nostdin -loglevel error -re -f lavfi -i nullsrc -t 60 -f null -") With {.UseShellExecute = False})
     End Function
 
     ''' <summary>What ffprobe reads of a file, a line a stream, e.g. "stream=width,height" or "format=duration".</summary>
