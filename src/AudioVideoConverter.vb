@@ -461,27 +461,25 @@ Public Class AudioVideoConverter
 
     Private Sub ProcessCommand(ByVal arguments As String)
         ' Method to start a process with the given arguments set by ConvertMedia() sub
-        Dim myProcess As Process
         Dim psInfo As New ProcessStartInfo
 
         Try
             ' Call ffmpeg and set arguments and hide window
             psInfo.FileName = (My.Application.Info.DirectoryPath & "\" & FFMPEG)
-            psInfo.Arguments = arguments.ToString
+            psInfo.Arguments = arguments
             psInfo.WindowStyle = ProcessWindowStyle.Hidden
             ' Start ffmpeg process
-            myProcess = Process.Start(psInfo)
-            _FfmpegProcess = myProcess
+            _FfmpegProcess = Process.Start(psInfo)
 
             ' Check for valid priority
-            If myProcess.HasExited = False And Not String.IsNullOrEmpty(_Priority) Then
+            If _FfmpegProcess.HasExited = False And Not String.IsNullOrEmpty(_Priority) Then
                 ' Set it, because we can
-                SetPriority(_Priority, myProcess)
+                SetPriority(_Priority, _FfmpegProcess)
             End If
 
             ' Start timer (Has a nice tick event)
-            _TimerConvert.Interval = 500
-            _TimerConvert.Start()
+            TimerConvert.Interval = 500
+            TimerConvert.Start()
 
         Catch ex As ObjectDisposedException
             RaiseEvent ErrorState(Me, New ErrorStateEventArgs(True, ex.Message))
@@ -504,8 +502,7 @@ Public Class AudioVideoConverter
     Private Function CheckFiles() As Boolean
         ' Method to check source, destination filenames and ffmpeg.exe -They exist; False when one is missing
         Try
-            ' This path must name the same file as FFMPEG, which ProcessCommand starts.
-            If Not File.Exists(My.Application.Info.DirectoryPath & "\ffmpeg.exe") Then
+            If Not File.Exists(My.Application.Info.DirectoryPath & "\" & FFMPEG) Then
                 Throw New IOException("Unable to locate ffmpeg.exe")
             End If
 
@@ -573,16 +570,15 @@ Public Class AudioVideoConverter
         ' 1073741824 is 1024 cubed. The ranges below meet without gaps, each ending one byte under
         ' the next unit.
         If bytes >= 1073741824 Then
-            conversion = CDbl(bytes / 1073741824)
+            conversion = bytes / 1073741824
             Return String.Format("{0:N2}", conversion) & " GB"
         ElseIf bytes >= 1048576 And bytes <= 1073741823 Then
-            conversion = CDbl(bytes / 1048576)
+            conversion = bytes / 1048576
             Return String.Format("{0:N2}", conversion) & " MB"
         ElseIf bytes >= 1024 And bytes <= 1048575 Then
-            conversion = CDbl(bytes / 1024)
+            conversion = bytes / 1024
             Return String.Format("{0:N2}", conversion) & " KB"
         ElseIf bytes >= 0 And bytes <= 1023 Then
-            conversion = CDbl(bytes)
             ' Plain bytes are shown without decimals, so 512 gives "512 bytes".
             Return String.Format("{0:N0}", bytes) & " bytes"
         Else
