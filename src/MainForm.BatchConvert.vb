@@ -6,10 +6,6 @@ Imports System.Threading
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
-    #Region " Private Members "
-
-    #End Region
-
     ''' <summary>
     ''' Runs the whole batch on the UI thread, one file at a time, and uses Application.DoEvents to
     ''' keep the form responsive. _OutputExtension must be set before this is called, because it is
@@ -166,17 +162,17 @@ Partial Friend Class MainForm
                 _FileEndTime = Date.Now
                 _FileElapsedTime = _FileEndTime.Subtract(_FileStartTime)
 
-                Dim etF As New StringBuilder
+                Dim formattedFileTime As New StringBuilder
 
                 ' Hours appear only when non-zero, and minutes are not padded. For example, 1 h 5
                 ' min 7 s shows as "1:5:07", and 45 s shows as "0:45". TimeSpan.Hours excludes
                 ' whole days.
                 If _FileElapsedTime.Hours > 0 Then
-                    etF.Append(_FileElapsedTime.Hours.ToString("##") & ":")
+                    formattedFileTime.Append(_FileElapsedTime.Hours.ToString("##") & ":")
                 End If
 
-                etF.Append(_FileElapsedTime.Minutes.ToString("#0") & ":" & _FileElapsedTime.Seconds.ToString("00"))
-                _FileFormattedElapsedTime = etF.ToString()
+                formattedFileTime.Append(_FileElapsedTime.Minutes.ToString("#0") & ":" & _FileElapsedTime.Seconds.ToString("00"))
+                _FileFormattedElapsedTime = formattedFileTime.ToString()
                 LabelFileElapsedTime.Text = _FileFormattedElapsedTime
                 LabelFileEndTime.Text = _FileEndTime.ToLongTimeString
                 _TotalOutputBytes += _OutputFileBytes
@@ -190,15 +186,15 @@ Partial Friend Class MainForm
                 _TotalEndTime = Date.Now
                 _TotalElapsedTime = _TotalEndTime.Subtract(_TotalStartTime)
 
-                Dim etT As New StringBuilder
+                Dim formattedTotalTime As New StringBuilder
 
                 If _TotalElapsedTime.Hours > 0 Then
-                    etT.Append(_TotalElapsedTime.Hours.ToString("##") & ":")
+                    formattedTotalTime.Append(_TotalElapsedTime.Hours.ToString("##") & ":")
                 End If
 
-                etT.Append(_TotalElapsedTime.Minutes.ToString("#0") & ":" & _TotalElapsedTime.Seconds.ToString("00"))
+                formattedTotalTime.Append(_TotalElapsedTime.Minutes.ToString("#0") & ":" & _TotalElapsedTime.Seconds.ToString("00"))
 
-                LabelTotalEndTime.Text = etT.ToString()
+                LabelTotalEndTime.Text = formattedTotalTime.ToString()
 
                 Log.AppendLog(
                     "Batch Conversion Complete, " & FormatBytes(_TotalInputBytes) & " (Input), " &

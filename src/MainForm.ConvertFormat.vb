@@ -4,20 +4,11 @@ Imports System.IO
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-#End Region
-
-#Region "Controls"
-#End Region
-
-#Region "Properties"
-#End Region
-
 #Region "Private Methods"
     Private Sub ConvertFormat(ByVal formatType As String)
 
         'Define extensions
-        Dim _Extension As String = String.Empty
+        Dim extension As String = String.Empty
 
         'Overwrite any existing instance of Ffmpeg
         If _Avc IsNot Nothing Then
@@ -37,10 +28,10 @@ Partial Friend Class MainForm
             ' falls through to Case Else and no conversion runs.
             Select Case formatType
 
-                ' The extension is kept in _Extension alongside the converter settings.
+                ' The extension is kept alongside the converter settings.
                 Case "WAVE Sound (WAV)"
                     'Set file extension
-                    _Extension = ".wav"
+                    extension = ".wav"
                     _Avc.AudioCodec = "pcm_s16le"
                     _Avc.AudioBitrate = "128"
                     _Avc.AudioChannels = "2"
@@ -52,7 +43,7 @@ Partial Friend Class MainForm
 
                 Case "MP3 Sound (MP3)"
                     'Set file extension
-                    _Extension = ".mp3"
+                    extension = ".mp3"
                     _Avc.AudioCodec = "mp3"
                     _Avc.AudioBitrate = "256"
                     _Avc.AudioChannels = "2"
@@ -62,7 +53,7 @@ Partial Friend Class MainForm
 
                 Case "Zune MPEG-4 Video 320x240"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoBitrate = "1500"
                     _Avc.VideoFrameRate = "29.97"
@@ -76,7 +67,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("480x360")
@@ -89,7 +80,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (4:3 640x480)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("640x480")
@@ -102,7 +93,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (15:8 480x272)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("480x272")
@@ -115,7 +106,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (15:8 750x400)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("750x400")
@@ -128,7 +119,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("480x360")
@@ -141,7 +132,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (16:9 640x360)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("640x360")
@@ -154,7 +145,7 @@ Partial Friend Class MainForm
 
                 Case "QuickTime MOV (Custom Size)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoSize = SetSize("480x360")
@@ -169,7 +160,7 @@ Partial Friend Class MainForm
                 ' new, no size from an earlier call applies.
                 Case "QuickTime MOV (Input Size/Aspect Ratio)"
                     'Set file extension
-                    _Extension = ".mov"
+                    extension = ".mov"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoBitrate = "360"
                     _Avc.AudioBitrate = "48"
@@ -183,7 +174,7 @@ Partial Friend Class MainForm
                 ' presets.
                 Case "Windows Media WMV (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("480x360")
                     _Avc.AudioChannels = "2"
@@ -195,7 +186,7 @@ Partial Friend Class MainForm
 
                 Case "Windows Media WMV (4:3 640x480)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("640x480")
                     _Avc.AudioChannels = "2"
@@ -207,7 +198,7 @@ Partial Friend Class MainForm
 
                 Case "Windows Media WMV (15:8 480x272)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("480x272")
                     _Avc.AudioChannels = "2"
@@ -219,7 +210,7 @@ Partial Friend Class MainForm
 
                 Case "Windows Media WMV (15:8 750x400)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("750x400")
                     _Avc.AudioChannels = "2"
@@ -231,7 +222,7 @@ Partial Friend Class MainForm
 
                 Case "Windows Media WMV (16:9 640x360)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("640x360")
                     _Avc.AudioChannels = "2"
@@ -243,7 +234,7 @@ Partial Friend Class MainForm
 
                 Case "Windows Media WMV (Custom Size)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.VideoSize = SetSize("480x360")
                     _Avc.AudioChannels = "2"
@@ -256,7 +247,7 @@ Partial Friend Class MainForm
                 ' No VideoSize is assigned, as in the other Input Size presets.
                 Case "Windows Media WMV (Input Size/Aspect Ratio)"
                     'Set file extension
-                    _Extension = ".wmv"
+                    extension = ".wmv"
                     _Avc.VideoCodec = "wmv2"
                     _Avc.AudioChannels = "2"
                     _Avc.AudioBitrate = "64"
@@ -268,7 +259,7 @@ Partial Friend Class MainForm
                 ' The MPEG1 presets set no audio bitrate or sample rate.
                 Case "MPEG1 (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     ' The aspect ratio matches the frame: 480/360 = 1.333, which is 4/3.
                     _Avc.VideoAspectRatio = "4:3"
@@ -281,7 +272,7 @@ Partial Friend Class MainForm
 
                 Case "MPEG1 (4:3 640x480)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     _Avc.VideoAspectRatio = "4:3"
                     _Avc.VideoFrameRate = "29.97"
@@ -293,7 +284,7 @@ Partial Friend Class MainForm
 
                 Case "MPEG1 (15:8 480x272)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     _Avc.VideoAspectRatio = "15:8"
                     _Avc.VideoFrameRate = "29.97"
@@ -306,7 +297,7 @@ Partial Friend Class MainForm
 
                 Case "MPEG1 (15:8 750x400)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     ' 750/400 = 1.875, which is 15/8.
                     _Avc.VideoAspectRatio = "15:8"
@@ -318,7 +309,7 @@ Partial Friend Class MainForm
 
                 Case "MPEG1 (16:9 640x360)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     ' 640/360 = 1.778, which is 16/9.
                     _Avc.VideoAspectRatio = "16:9"
@@ -331,7 +322,7 @@ Partial Friend Class MainForm
                 ' No aspect ratio is assigned for the custom size, unlike the fixed MPEG1 sizes.
                 Case "MPEG1 (Custom Size)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("640x360")
@@ -341,7 +332,7 @@ Partial Friend Class MainForm
 
                 Case "MPEG1 (Input Size/Aspect Ratio)"
                     'Set file extension
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.VideoCodec = "mpeg1video"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.AudioChannels = "2"
@@ -350,7 +341,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoAspectRatio = "4:3"
                     ' The bitrate is set to an empty string, the same value a "Not Set" choice
@@ -367,7 +358,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (4:3 640x480)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoAspectRatio = "4:3"
                     _Avc.VideoBitrate = ""
@@ -382,7 +373,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (15:8 480x272)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoAspectRatio = "15:8"
                     _Avc.VideoBitrate = ""
@@ -397,7 +388,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (15:8 750x400)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoAspectRatio = "15:8"
                     _Avc.VideoBitrate = ""
@@ -412,7 +403,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (16:9 640x360)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoAspectRatio = "16:9"
                     _Avc.VideoBitrate = ""
@@ -427,7 +418,7 @@ Partial Friend Class MainForm
 
                 Case "MP4 (Custom Size)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoBitrate = ""
                     _Avc.VideoFrameRate = "29.97"
@@ -442,7 +433,7 @@ Partial Friend Class MainForm
                 ' No size or aspect ratio is assigned for this preset.
                 Case "MP4 (Input Size/Aspect Ratio)"
                     'Set file extension
-                    _Extension = ".mp4"
+                    extension = ".mp4"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoBitrate = ""
                     _Avc.VideoFrameRate = "29.97"
@@ -457,7 +448,7 @@ Partial Friend Class MainForm
                 ' is passed on.
                 Case "Flash (4:3 480x360)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("480x360")
@@ -467,7 +458,7 @@ Partial Friend Class MainForm
 
                 Case "Flash (4:3 640x480)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("640x480")
@@ -477,7 +468,7 @@ Partial Friend Class MainForm
 
                 Case "Flash (15:8 480x272)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("480x272")
@@ -487,7 +478,7 @@ Partial Friend Class MainForm
 
                 Case "Flash (15:8 750x400)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("750x400")
@@ -497,7 +488,7 @@ Partial Friend Class MainForm
 
                 Case "Flash (16:9 640x360)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("640x360")
@@ -507,7 +498,7 @@ Partial Friend Class MainForm
 
                 Case "Flash (Custom Size)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.VideoSize = SetSize("480x360")
@@ -518,7 +509,7 @@ Partial Friend Class MainForm
                 ' Only codec, frame rate, volume and the two flags are set; size is not assigned.
                 Case "Flash (Input Size/Aspect Ratio)"
                     'Set file extension
-                    _Extension = ".flv"
+                    extension = ".flv"
                     _Avc.VideoCodec = "flv"
                     _Avc.VideoFrameRate = "29.97"
                     _Avc.AudioVolume = _AudioVolume.ToString
@@ -529,7 +520,7 @@ Partial Friend Class MainForm
                 ' below.
                 Case "AVI (MPEG4 DivX HQ 320x240)"
                     'Set file extension
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoFrameRate = "29.97"
@@ -541,7 +532,7 @@ Partial Friend Class MainForm
 
                 Case "AVI (MPEG4 DivX 320x240)"
                     'Set file extension
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.VideoCodec = "mpeg4"
                     _Avc.VideoBitrate = "360"
                     _Avc.VideoFrameRate = "29.97"
@@ -556,48 +547,48 @@ Partial Friend Class MainForm
                 ' The disc and DV targets set only TargetFormat and the extension: VCD, SVCD and
                 ' DVD use .mpg, while DV and DV50 use .avi.
                 Case "NTSC-VCD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "ntsc-vcd"
 
                 Case "NTSC-SVCD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "ntsc-svcd"
 
                 Case "NTSC-DVD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "ntsc-dvd"
 
                 Case "NTSC-DV"
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.TargetFormat = "ntsc-dv"
 
                 Case "NTSC-DV50"
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.TargetFormat = "ntsc-dv50"
 
                 Case "PAL-VCD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "pal-vcd"
 
                 Case "PAL-SVCD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "pal-svcd"
 
                 Case "PAL-DVD"
-                    _Extension = ".mpg"
+                    extension = ".mpg"
                     _Avc.TargetFormat = "pal-dvd"
 
                 Case "PAL-DV"
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.TargetFormat = "pal-dv"
 
                 Case "PAL-DV50"
-                    _Extension = ".avi"
+                    extension = ".avi"
                     _Avc.TargetFormat = "pal-dv50"
 
                 Case "Custom Format"
                     ' Set formats
-                    _Extension = ComboBoxExtension.Text
+                    extension = ComboBoxExtension.Text
                     ' "Not Set" must match the combo item text exactly. Each such choice becomes
                     ' an empty string rather than leaving the property untouched.
                     If ComboBoxSize.Text = "Not Set" Then _Avc.VideoSize = String.Empty Else _Avc.VideoSize = ComboBoxSize.Text

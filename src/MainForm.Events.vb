@@ -11,21 +11,21 @@ Partial Class MainForm
 
         ' This routine aborts all pending activities and closes the application
 
-        Dim DialogResult As DialogResult
-        DialogResult = System.Windows.Forms.MessageBox.Show("Do you want to Quit", "Select an option", _
+        Dim quitAnswer As DialogResult
+        quitAnswer = System.Windows.Forms.MessageBox.Show("Do you want to Quit", "Select an option", _
                     MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
                     MessageBoxDefaultButton.Button1, _
                     MessageBoxOptions.DefaultDesktopOnly, False)
 
         'Diaplay Dialog results 
-        If DialogResult = System.Windows.Forms.DialogResult.Yes Then
+        If quitAnswer = DialogResult.Yes Then
             If DemoVersion Then
                 System.Diagnostics.Process.Start("http://www.videoconverter.example/best-video-converter.htm")
             End If
         End If
         ' Closing is cancelled when the answer to the Quit prompt is No, for Application.Exit calls,
         ' and for user closes while _EnableExit is False.
-        If DialogResult = System.Windows.Forms.DialogResult.No _
+        If quitAnswer = DialogResult.No _
             Or e.CloseReason = System.Windows.Forms.CloseReason.ApplicationExitCall _
             Or (e.CloseReason = System.Windows.Forms.CloseReason.UserClosing And _EnableExit = False) Then
             e.Cancel = True

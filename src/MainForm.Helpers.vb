@@ -348,7 +348,7 @@ Partial Friend Class MainForm
         ToolStripStatusLabelCount.Text = ""
 
         LabelBytesPerSecond.Text = ""
-        LabelBytesPerSecondSescription.Visible = False
+        LabelBytesPerSecondDescription.Visible = False
         LabelFileElapsedTime.Text = ""
         LabelFileElapsedTimeDescription.Visible = False
         LabelFileEndTime.Text = ""
@@ -396,7 +396,7 @@ Partial Friend Class MainForm
     ''' </summary>
     Private Sub ShowSummary(ByVal batch As Boolean)
         LabelBytesPerSecond.Text = ""
-        LabelBytesPerSecondSescription.Visible = True
+        LabelBytesPerSecondDescription.Visible = True
         LabelFileElapsedTime.Text = ""
         LabelFileElapsedTimeDescription.Visible = True
         LabelFileEndTime.Text = ""
@@ -624,16 +624,15 @@ Partial Friend Class MainForm
     ''' ".exe". Returns 0 when there are none.
     ''' </summary>
     Private Shared Function InstanceNumber(ByVal processName As String) As Integer
-        Dim aProcesses As Process() = Process.GetProcesses
-        Dim b As Integer = 0
+        Dim count As Integer = 0
 
-        For Each ps As Process In aProcesses
-            If ps.ProcessName.ToString.Equals(processName) Then
-                b = b + 1
+        For Each ps As Process In Process.GetProcesses
+            If ps.ProcessName.Equals(processName) Then
+                count = count + 1
             End If
         Next
 
-        Return b
+        Return count
     End Function
 
     ''' <summary>
@@ -641,14 +640,13 @@ Partial Friend Class MainForm
     ''' comparison is exact and case-sensitive, and ProcessName has no ".exe" suffix.
     ''' </summary>
     Private Shared Function GetProcessId(ByVal processName As String) As Integer
-        Dim aProcesses As Process() = Process.GetProcesses
-        Dim b As Integer = 0
-        For Each ps As Process In aProcesses
-            If ps.ProcessName.ToString.Equals(processName) Then
-                b = ps.Id
+        Dim processId As Integer = 0
+        For Each ps As Process In Process.GetProcesses
+            If ps.ProcessName.Equals(processName) Then
+                processId = ps.Id
             End If
         Next
-        Return b
+        Return processId
     End Function
 
     ''' <summary>
@@ -670,7 +668,6 @@ Partial Friend Class MainForm
             dividedBytes = bytes / 1024.0
             formattedBytes = String.Format("{0:N2}", dividedBytes) & " KB"
         ElseIf (bytes >= 0) And (bytes <= 1023) Then ' less that 1 KB
-            dividedBytes = bytes
             formattedBytes = String.Format("{0:N0}", bytes) & " bytes"
         Else
             ' A negative byte count yields an empty string.
@@ -681,8 +678,6 @@ Partial Friend Class MainForm
     End Function
 
     Private Shared Function CancelConvert() As Boolean
-        Dim success As Boolean
-
         ' Any caught exception leaves the whole loop, so other ffmpeg instances can still be
         ' running afterwards. An ArgumentException is not logged.
         Try
@@ -715,8 +710,7 @@ Partial Friend Class MainForm
         End Try
 
         ' The result is True on every path, whether or not all processes ended.
-        success = True
-        Return success
+        Return True
     End Function
 
     Private Function SetSize(ByVal size As String) As String
@@ -724,7 +718,6 @@ Partial Friend Class MainForm
         Dim width As Integer
         Dim height As Integer
         Dim sizeText As String
-        Dim calculatedSize As Integer
 
         ' Split compares case-sensitively by default, so size must use a lowercase x, as in
         ' "640x480". Without an x, sizeArray has one element and reading sizeArray(1) throws. A
@@ -747,8 +740,7 @@ Partial Friend Class MainForm
         ElseIf _UseCustomSize Then
             ' A custom size ignores the input dimensions and takes width and height from the two
             ' numeric boxes.
-            calculatedSize = Convert.ToInt32(NumericUpDownOutputWidth.Value)
-            sizeText = calculatedSize.ToString & "x" & Convert.ToInt32(NumericUpDownOutputHeight.Value).ToString
+            sizeText = Convert.ToInt32(NumericUpDownOutputWidth.Value).ToString & "x" & Convert.ToInt32(NumericUpDownOutputHeight.Value).ToString
         End If
 
         Return sizeText

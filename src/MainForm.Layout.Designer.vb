@@ -135,7 +135,7 @@ Partial Class MainForm
         Me.LabelOutputBytes = New System.Windows.Forms.Label
         Me.LabelInputBytesDescription = New System.Windows.Forms.Label
         Me.LabelBytesPerSecond = New System.Windows.Forms.Label
-        Me.LabelBytesPerSecondSescription = New System.Windows.Forms.Label
+        Me.LabelBytesPerSecondDescription = New System.Windows.Forms.Label
         Me.LabelInputBytes = New System.Windows.Forms.Label
         Me.LabelFileEndTime = New System.Windows.Forms.Label
         Me.LabelFileEndTimeDescription = New System.Windows.Forms.Label
@@ -1493,7 +1493,7 @@ Partial Class MainForm
         Me.PanelSummary.Controls.Add(Me.LabelOutputBytes)
         Me.PanelSummary.Controls.Add(Me.LabelInputBytesDescription)
         Me.PanelSummary.Controls.Add(Me.LabelBytesPerSecond)
-        Me.PanelSummary.Controls.Add(Me.LabelBytesPerSecondSescription)
+        Me.PanelSummary.Controls.Add(Me.LabelBytesPerSecondDescription)
         Me.PanelSummary.Controls.Add(Me.LabelInputBytes)
         Me.PanelSummary.Controls.Add(Me.LabelFileEndTime)
         Me.PanelSummary.Controls.Add(Me.LabelFileEndTimeDescription)
@@ -1581,16 +1581,16 @@ Partial Class MainForm
         Me.LabelBytesPerSecond.TabIndex = 23
         Me.LabelBytesPerSecond.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'LabelBytesPerSecondSescription
+        'LabelBytesPerSecondDescription
         '
-        Me.LabelBytesPerSecondSescription.AutoSize = True
-        Me.LabelBytesPerSecondSescription.Location = New System.Drawing.Point(424, 75)
-        Me.LabelBytesPerSecondSescription.Name = "LabelBytesPerSecondSescription"
-        Me.LabelBytesPerSecondSescription.Size = New System.Drawing.Size(82, 15)
-        Me.LabelBytesPerSecondSescription.TabIndex = 19
-        Me.LabelBytesPerSecondSescription.Text = "Bytes/Second:"
-        Me.ToolTip1.SetToolTip(Me.LabelBytesPerSecondSescription, "Processing rate")
-        Me.LabelBytesPerSecondSescription.Visible = False
+        Me.LabelBytesPerSecondDescription.AutoSize = True
+        Me.LabelBytesPerSecondDescription.Location = New System.Drawing.Point(424, 75)
+        Me.LabelBytesPerSecondDescription.Name = "LabelBytesPerSecondDescription"
+        Me.LabelBytesPerSecondDescription.Size = New System.Drawing.Size(82, 15)
+        Me.LabelBytesPerSecondDescription.TabIndex = 19
+        Me.LabelBytesPerSecondDescription.Text = "Bytes/Second:"
+        Me.ToolTip1.SetToolTip(Me.LabelBytesPerSecondDescription, "Processing rate")
+        Me.LabelBytesPerSecondDescription.Visible = False
         '
         'LabelInputBytes
         '

@@ -691,7 +691,7 @@ Partial Friend Class MainForm
             LabelTotalElapsedTime.Text = _TotalFormattedElapsedTime
         End If
         'Estimated Bytes per Second
-        Dim _EstimatedBytesPerSecond As Long = 0
+        Dim estimatedBytesPerSecond As Long = 0
         'Current File Output Size
         If File.Exists(_OutputFile) Then
             Dim finfo As FileInfo = New FileInfo(_OutputFile)
@@ -706,12 +706,12 @@ Partial Friend Class MainForm
             ' label, and the tick ends.
             Try
                 'Bytes per second shows how fast converter is working
-                _EstimatedBytesPerSecond = _
+                estimatedBytesPerSecond = _
                     CLng(_OutputFileBytes / _FileElapsedTime.TotalSeconds * _
                     _EstimateFactor)
                 'Set the Label
                 LabelBytesPerSecond.Text = _
-                    FormatBytes(_EstimatedBytesPerSecond)
+                    FormatBytes(estimatedBytesPerSecond)
             Catch ex As DivideByZeroException
                 LabelBytesPerSecond.Text = ""
                 Exit Sub

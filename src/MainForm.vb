@@ -70,7 +70,7 @@ Partial Class MainForm
     Friend WithEvents LabelTotalEndTime As System.Windows.Forms.Label
     Friend WithEvents LabelInputBytesDescription As System.Windows.Forms.Label
     Friend WithEvents LabelBytesPerSecond As System.Windows.Forms.Label
-    Friend WithEvents LabelBytesPerSecondSescription As System.Windows.Forms.Label
+    Friend WithEvents LabelBytesPerSecondDescription As System.Windows.Forms.Label
     Friend WithEvents LabelInputBytes As System.Windows.Forms.Label
     Friend WithEvents LabelFileEndTime As System.Windows.Forms.Label
     Friend WithEvents LabelFileEndTimeDescription As System.Windows.Forms.Label
