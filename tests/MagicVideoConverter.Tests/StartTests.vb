@@ -44,6 +44,19 @@ Public Class StartTests
 
     <Fact>
     Public Sub SettingsSetOnScreenAreThereAfterRestart()
+        ' A new user, with nothing stored yet: a check box saves the settings, the others as they were.
+        For Each store As FileInfo In Directory.CreateDirectory(Path.Combine(Ui.Work, "data")).GetFiles("user.config", SearchOption.AllDirectories)
+            store.Delete()
+        Next
+        Ui.Start(keepSettings:=True)
+        Ui.Run(Sub() Ui.Main.CheckBoxPlayAfterConversion.Checked = True)
+        Ui.Quit()
+        Ui.Start(keepSettings:=True)
+        Ui.Run(Sub()
+                   Assert.True(Ui.Main.CheckBoxPlayAfterConversion.Checked)
+                   Assert.Equal("MP4 (4:3 480x360)", Ui.Main.ComboBoxDefinedFormat.Text)
+                   Assert.Equal("mpeg4", Ui.Main.ComboBoxCodec.Text)
+               End Sub)
         Ui.Start()
         Ui.Run(Sub()
                    Ui.Main.ComboBoxDefinedFormat.SelectedItem = "Flash (4:3 640x480)"

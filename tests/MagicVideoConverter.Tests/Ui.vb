@@ -65,7 +65,8 @@ Friend NotInheritable Class Ui
 
     ''' <summary>
     ''' Starts the program as a user does: the trial screen, then Continue. Unless kept, the settings
-    ''' are first set back to their defaults, with the folders in a work folder of the test.
+    ''' are first set back to their defaults, with the folders in a work folder of the test; kept,
+    ''' they are read again from the store, as a restart reads them.
     ''' </summary>
     Public Shared Function Start(Optional ByVal keepSettings As Boolean = False) As String
         Dim folder As String = Path.Combine(Work, Guid.NewGuid().ToString("N"))
@@ -81,6 +82,8 @@ Friend NotInheritable Class Ui
                     App.MySettings.Default.LastSaveFolder = folder
                     App.MySettings.Default.LastPlaybackFolder = folder
                     App.MySettings.Default.Save()
+                Else
+                    App.MySettings.Default.Reload()
                 End If
                 App.MyProject.Forms.launcher.Show()
                 App.MyProject.Forms.launcher.Button2.PerformClick()
