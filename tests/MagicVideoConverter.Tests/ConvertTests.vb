@@ -1,5 +1,6 @@
 ''' <summary>Input, output, formats and converting (jobs 9-20).</summary>
 Public Class ConvertTests
+    Inherits ProgramTest
 
     Private Shared Function Status() As String
         Return Ui.Get(Function() Ui.Main.ToolStripStatusLabelConversionStatus.Text)
@@ -37,7 +38,6 @@ Public Class ConvertTests
                    Assert.Equal("clip-1.mp4", Ui.Main.TextBoxOutputFileName.Text)
                End Sub)
         Assert.Equal("Loaded: clip.avi", Status())
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -52,7 +52,6 @@ Public Class ConvertTests
                    Assert.Equal(other, Ui.Main.TextBoxOutputFolder.Text)
                    Assert.Equal("clip-1-1.mp4", Ui.Main.TextBoxOutputFileName.Text)
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -69,7 +68,6 @@ Public Class ConvertTests
                    Assert.Equal(folder, Ui.Main.TextBoxOutputFolder.Text)
                    Assert.True(Ui.Main.ButtonBrowseOutput.Enabled)
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -86,7 +84,6 @@ Public Class ConvertTests
                    Next
                End Sub)
         Ui.WaitUntil(Function() Ui.Main.ComboBoxCodec.Enabled AndAlso Ui.Main.ComboBoxExtension.Enabled, 5)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -104,7 +101,6 @@ Public Class ConvertTests
         Assert.Equal("480,360", Ui.Probe(output, "stream=width,height")(0))
         Assert.InRange(Double.Parse(Ui.Probe(output, "format=duration")(0), Globalization.CultureInfo.InvariantCulture), 119.0, 120.5)
         Assert.Contains("Conversion complete for ""long.avi", LogText())
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -121,7 +117,6 @@ Public Class ConvertTests
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mpg""", ConvertAndWait())
         Assert.Equal("352,288", Ui.Probe(Path.Combine(folder, "clip-1.mpg"), "stream=width,height")(0))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -141,7 +136,6 @@ Public Class ConvertTests
                End Sub)
         Assert.Equal("Converted: clip.avi to "".mov""", ConvertAndWait())
         Assert.Equal({"160,120", "1"}, Ui.Probe(Path.Combine(folder, "clip-1.mov"), "stream=width,height,channels"))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -164,7 +158,6 @@ Public Class ConvertTests
         Finally
             File.Move(encoder & ".away", encoder)
         End Try
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -180,7 +173,6 @@ Public Class ConvertTests
         Dim samples() As Byte = File.ReadAllBytes(Path.Combine(folder, "clip-1.wav"))
         Assert.True(samples.Length > 100000)
         Assert.All(samples.Skip(samples.Length \ 2).Take(1000), Sub(b) Assert.Equal(0, b))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -212,7 +204,6 @@ Public Class ConvertTests
         Dim text As String = LogText()
         Assert.Contains("Batch Conversion Began.", text)
         Assert.Contains("Batch Conversion Complete, ", text)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -225,12 +216,13 @@ Public Class ConvertTests
                    Ui.Main.ComboBoxDefinedFormat.SelectedItem = "MP4 (4:3 640x480)"
                    Ui.Main.ButtonConvert.PerformClick()
                End Sub)
-        Ui.WaitUntil(Function() Process.GetProcessesByName("ffmpeg").Length > 0, 10)
+        ' The encoder runs once it has made the output file; Kill does not wait for it to end.
+        Ui.WaitUntil(Function() File.Exists(Path.Combine(folder, "long-1.mp4")), 10)
+        Dim encoders() As Process = Process.GetProcessesByName("ffmpeg")
         Ui.Run(Sub() Ui.Main.MenuCancel.PerformClick())
-        Assert.Empty(Process.GetProcessesByName("ffmpeg"))
+        Ui.WaitUntil(Function() encoders.All(Function(encoder) encoder.HasExited), 10)
         Assert.Contains("Conversion Cancelled for long.avi", LogText())
         Ui.Run(Sub() Assert.True(Ui.Main.ButtonBrowseInput.Enabled))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -245,7 +237,6 @@ Public Class ConvertTests
         Assert.False(File.Exists(Path.Combine(folder, "clip.avi")))
         Assert.True(File.Exists(Path.Combine(Ui.Work, "data", "Trash", "files", "clip.avi")))
         Assert.Contains("Recycled File: clip.avi.", LogText())
-        Ui.Quit()
     End Sub
 
 End Class

@@ -1,5 +1,6 @@
 ''' <summary>Playback, players, output folder and log (jobs 21-25), through the stand-ins.</summary>
 Public Class PlayerTests
+    Inherits ProgramTest
 
     ''' <summary>Browse (...) for the file, then Play, answering what Play asks with those buttons.</summary>
     Private Shared Sub Play(ByVal file As String, ParamArray buttons() As String)
@@ -33,7 +34,6 @@ Public Class PlayerTests
                    Assert.Equal("Loaded to Convert: clip.avi to "".wav""", Ui.Main.ToolStripStatusLabelConversionStatus.Text)
                End Sub)
         Ui.WaitUntil(Function() Ui.HandedTo("wmplayer.exe").Contains(clip) AndAlso Ui.HandedTo("FLVPlayer.exe").Contains(flash), 10)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -49,7 +49,6 @@ Public Class PlayerTests
                       "This file cannot be played by the currently selected player.",
                       "This file cannot be played by the currently selected player."}, Ui.Answered)
         Assert.Empty(Ui.HandedTo("wmplayer.exe").Where(Function(f) f.StartsWith(folder)))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -72,7 +71,6 @@ Public Class PlayerTests
                    Assert.True(Ui.Main.MenuAutoSelectPlayer.Checked)
                    Assert.False(Ui.Main.MenuSelectQuickTimePlayer.Checked)
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -87,7 +85,6 @@ Public Class PlayerTests
                    Ui.Main.ButtonConvert.PerformClick()
                End Sub)
         Ui.WaitUntil(Function() Ui.HandedTo("QuickTimePlayer.exe").Contains(Path.Combine(folder, "clip-1.mp4")) AndAlso Ui.HandedTo("explorer.exe").Contains(folder))
-        Ui.Quit()
     End Sub
 
     <Fact>

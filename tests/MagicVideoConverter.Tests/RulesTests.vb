@@ -1,5 +1,6 @@
 ''' <summary>The rules the jobs rest on: extensions, sizes, byte counts, empty results.</summary>
 Public Class RulesTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub ExtensionIsNoneForNoFormatAndErrorForAnUnknownOne()
@@ -41,7 +42,6 @@ Public Class RulesTests
                    Assert.Equal(MediaPlayer.FlvPlayer, Ui.Call("AutoSelectPlayer", file))
                    Assert.True(CBool(Ui.Call("IsFileSupported", file, MediaPlayer.FlvPlayer)))
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -58,7 +58,6 @@ Public Class RulesTests
                    Ui.Main.NumericUpDownOutputHeight.Value = 200
                    Assert.Equal("320x200", Ui.Call("SetSize", "640x480"))
                End Sub)
-        Ui.Quit()
     End Sub
 
 End Class

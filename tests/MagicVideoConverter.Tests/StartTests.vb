@@ -1,5 +1,6 @@
 ''' <summary>Start, main window, About, exit, settings and priority (jobs 1, 3-8).</summary>
 Public Class StartTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub ContinueHidesTrialScreenAndOpensLoadedMainWindow()
@@ -28,7 +29,6 @@ Public Class StartTests
         Ui.Answer("OK")
         Ui.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ui.Main.LabelHeader, {EventArgs.Empty}))
         Assert.Equal({"About Best Video Converter", "About Best Video Converter"}, Ui.Answered)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -39,7 +39,6 @@ Public Class StartTests
         Ui.Run(Sub() Ui.Main.MenuExit.PerformClick())
         Assert.Equal({"Do you want to Quit"}, Ui.Answered)
         Ui.Run(Sub() Assert.True(Ui.Main.Visible))
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -77,7 +76,6 @@ Public Class StartTests
                    Assert.True(Ui.Main.MenuSelectZunePlayer.Checked)
                    Assert.False(Ui.Main.MenuAutoSelectPlayer.Checked)
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -99,7 +97,6 @@ Public Class StartTests
                    Assert.Equal("", App.MySettings.Default.LastOpenFolder)
                    Assert.Equal("Normal", App.MySettings.Default.Priority)
                End Sub)
-        Ui.Quit()
     End Sub
 
     <Fact>
@@ -120,7 +117,6 @@ Public Class StartTests
         Finally
             encoder.Kill()
         End Try
-        Ui.Quit()
     End Sub
 
 End Class

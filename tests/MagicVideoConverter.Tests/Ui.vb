@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -15,7 +16,14 @@ Friend NotInheritable Class Ui
     Private Shared ReadOnly Invoker As Control
     Private Shared ReadOnly Answers As New List(Of Func(Of Form, Boolean))
 
+    <DllImport("libc", EntryPoint:="signal")>
+    Private Shared Function SetSignalHandler(ByVal signalNumber As Integer, ByVal handler As IntPtr) As IntPtr
+    End Function
+
     Shared Sub New()
+        ' An abort in native code (SIGABRT, such as glibc's "double free") ends the test host at
+        ' once: Mono's crash reporter can hang after it, and the whole run with it.
+        SetSignalHandler(6, IntPtr.Zero)
         Directory.CreateDirectory(Work)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Work, "data"))
         Environment.SetEnvironmentVariable("HOST_STANDIN_LOG", HandedLog)
@@ -38,14 +46,27 @@ Friend NotInheritable Class Ui
         uiThread.Start()
         ready.WaitOne()
         Invoker = invokerControl
+        ' The program's thread ends before the test host does, as a program's does before it exits:
+        ' at the exit Mono frees every object, fonts too, which that thread would still be using.
+        AddHandler AppDomain.CurrentDomain.ProcessExit,
+            Sub()
+                Invoker.BeginInvoke(New Action(AddressOf System.Windows.Forms.Application.ExitThread))
+                uiThread.Join(5000)
+            End Sub
     End Sub
 
     Public Shared Sub Run(ByVal action As Action)
-        Invoker.Invoke(action)
+        [Get](Function()
+                  action()
+                  Return True
+              End Function)
     End Sub
 
+    ''' <summary>Calls the getter on the program's thread; a dialog nobody answers fails the test after a minute.</summary>
     Public Shared Function [Get](Of T)(ByVal getter As Func(Of T)) As T
-        Return CType(Invoker.Invoke(getter), T)
+        Dim pending As IAsyncResult = Invoker.BeginInvoke(getter)
+        If Not pending.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The program did not answer in time.")
+        Return CType(Invoker.EndInvoke(pending), T)
     End Function
 
     Public Shared Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 90)
@@ -93,15 +114,24 @@ Friend NotInheritable Class Ui
 
     ''' <summary>
     ''' Ends the program from outside, as Ctrl+C does in its terminal: No at the Quit prompt keeps
-    ''' the window, and Yes cannot end it under Mono (README, Known limit).
+    ''' the window, and Yes cannot end it under Mono (README, Known limit). Disposing the window
+    ''' raises no Quit prompt; a dialog that a failed test left open is closed first.
     ''' </summary>
     Public Shared Sub Quit()
-        ' Disposing the window still raises its Quit prompt under Mono.
-        Answer("No")
+        SyncLock Answers
+            Answers.Clear()
+        End SyncLock
         Run(Sub()
+                For Each dialog As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                    dialog.Close()
+                Next
                 Log.CloseLog()
                 Main.Dispose()
                 App.MyProject.Forms.launcher.Dispose()
+                ' The ended program's fonts are freed now, while this thread waits, not by the
+                ' finalizer while the next start makes new ones (libgdiplus: "double free").
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
             End Sub)
     End Sub
 
@@ -196,4 +226,13 @@ Friend NotInheritable Class Ui
         Next
         Return False
     End Function
+End Class
+
+''' <summary>After each test, passed or failed, the program is ended as Quit ends it, so the next test starts on its own.</summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Ui.Get(Function() Ui.Main.Visible) Then Ui.Quit()
+    End Sub
 End Class
